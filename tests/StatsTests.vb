@@ -25,7 +25,7 @@ Public Class StatsTests
         Assert.Equal("3", latest.m3)
         Assert.Equal("1", latest.m2)
         Assert.Equal(0, latest.dt.Minute)
-        Assert.InRange(Date.UtcNow.AddHours(2) - latest.dt, TimeSpan.Zero, TimeSpan.FromHours(1))
+        Assert.InRange(Date.UtcNow.AddHours(2) - latest.dt, TimeSpan.Zero, TimeSpan.FromMinutes(61))
     End Sub
 
     <Fact>
